@@ -5,7 +5,7 @@ Imports System.IO
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim MsgResult As String
 
         ' -1 marks unsaved work, and the prompt appears only then; the New menu item resets this
@@ -31,7 +31,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Form1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Form1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
 
         ' Enter commits the input through s_Nyuroku only while both flags are set. Button3 sets
         ' moji_FL to True.
@@ -43,7 +43,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         f1_Start_FL = False
         myPath = Directory.GetCurrentDirectory() '----------カレントディレクトリ取得

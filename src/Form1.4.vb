@@ -14,6 +14,15 @@ Partial Public Class Form1
     Dim ksentaku_No As Integer
     Public zu_Renn, katachi_ren As Short
 
+    Dim mouseIchiX, mouseIchiY, maeIchiX, maeichiY, zen_drag_x, zen_drag_y As Single
+    Dim m_IchiX, m_IchiY, mycount, TimeCount As Integer
+    Dim drag_FL, Zen_drag_FL, moji_drag_FL, zu_drag_Fl, mouse_Ichi_FL As Boolean
+    Dim sentaku, sentakuNO, Zen_sentaku, moji_sentakuNo, zu_sentakuNo As Integer
+    Dim intKeshi, intKeshi_Moji, intKeshi_Sen As Integer
+    Public Dclic, double_Fl As Boolean
+    '矢印キーの状態(user32、Monoではstubs/user32.cのlibuser32.so)
+    Private Declare Function GetAsyncKeyState Lib "user32" (ByVal vKey As Integer) As Short
+
 
 #End Region
 

@@ -356,6 +356,96 @@ Partial Public Class Form1
 
     End Sub
 
+    '#キャンバス描画　図表の上にセット点、プレビュー、選択を重ねる
+    Private Sub PictureBox1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBox1.Paint
+        Dim g As Graphics = e.Graphics
+        s_Hyoji(g)
+        set_X = Math.Round(mouseIchiX / Size_x, MidpointRounding.AwayFromZero)
+        set_Y = Math.Round(mouseIchiY / Size_y, MidpointRounding.AwayFromZero)
+        If Not mouse_Ichi_FL Then Exit Sub
+
+        Dim i As Integer
+        Dim iro As Color = Color.FromArgb(120, color_R, color_G, color_B)
+        If Not (drag_FL OrElse Zen_drag_FL OrElse moji_drag_FL OrElse zu_drag_Fl) Then
+            zu_sentakuNo = 0
+            moji_sentakuNo = 0
+            sentaku = 0
+            sentakuNO = 0
+            Zen_sentaku = 0
+            If Not (CheckBox2.Checked OrElse CheckBox8.Checked OrElse CheckBox11.Checked) Then
+                '入力モードのプレビュー
+                If CheckBox3.Checked Then
+                    If moji_FL Then s_Moji(g, TextBox2.Text, set_X * Size_x, set_Y * Size_y, ComboBox2.Text, Val(ComboBox3.Text), CheckBox6.Checked, CheckBox5.Checked, iro)
+                ElseIf CheckBox4.Checked Then
+                    If waku_Write_on Then
+                        Dim L As Integer = UBound(intWaku, 2)
+                        Dim p As New Pen(iro, intSen_Ftosa * S)
+                        g.DrawLine(p, intWaku(1, L) * Size_x, intWaku(2, L) * Size_y, set_X * Size_x, set_Y * Size_y)
+                        p.Dispose()
+                    End If
+                ElseIf CheckBox10.Checked Then
+                    s_Zukei(g, intShape, set_X * Size_x, set_Y * Size_y, Size_x, iro, intSen_Ftosa * S, suuTotal, katachi_ren, zu_Renn)
+                End If
+            ElseIf CheckBox3.Checked Then
+                '一番新しい文字で、枠にマウスがあるもの
+                For i = UBound(strMoji, 2) To 1 Step -1
+                    Dim w As Single = Val(strMoji(12, i)) * Val(strMoji(8, i)) * S
+                    Dim h As Single = Val(strMoji(13, i)) * Val(strMoji(8, i)) * S
+                    If CBool(strMoji(11, i)) Then
+                        Dim t As Single = w
+                        w = h
+                        h = t
+                    End If
+                    Dim x As Single = Val(strMoji(1, i)) * Size_x
+                    Dim y As Single = Val(strMoji(2, i)) * Size_y
+                    If Val(strMoji(3, i)) = 0 AndAlso mouseIchiX >= x AndAlso mouseIchiX <= x + w AndAlso mouseIchiY >= y AndAlso mouseIchiY <= y + h Then
+                        moji_sentakuNo = i
+                        Exit For
+                    End If
+                Next
+            ElseIf Not CheckBox4.Checked Then
+                '一番新しい図形で、基準点がマウスから1マス以内のもの
+                For i = UBound(intData, 2) To 1 Step -1
+                    If intData(3, i) = 0 AndAlso Math.Abs(intData(1, i) * Size_x - mouseIchiX) <= Size_x AndAlso Math.Abs(intData(2, i) * Size_y - mouseIchiY) <= Size_y Then
+                        zu_sentakuNo = i
+                        Exit For
+                    End If
+                Next
+            End If
+            If zu_sentakuNo > 0 OrElse moji_sentakuNo > 0 Then
+                Me.Cursor = Cursors.SizeAll
+            Else
+                Me.Cursor = Cursors.Default
+            End If
+        End If
+
+        '移動モードで選んだ囲み線：枠と点を強調し、マウスの下の点か枠全体を選ぶ
+        If CheckBox4.Checked AndAlso kakomi_sentaku Then
+            Dim p As New Pen(Color.HotPink, 2)
+            p.DashStyle = Drawing2D.DashStyle.Dash
+            For i = 1 To UBound(intWaku, 2)
+                If intWaku(0, i) = ksentaku_No AndAlso intWaku(3, i) = 0 Then
+                    Dim px As Single = intWaku(1, i) * Size_x
+                    Dim py As Single = intWaku(2, i) * Size_y
+                    If intWaku(13, i) = 99 Then
+                        g.DrawRectangle(p, intWaku(9, i) * Size_x, intWaku(11, i) * Size_y, (intWaku(10, i) - intWaku(9, i)) * Size_x, (intWaku(12, i) - intWaku(11, i)) * Size_y)
+                    End If
+                    g.FillRectangle(Brushes.HotPink, px - 3, py - 3, 6, 6)
+                    If Not drag_FL AndAlso Not Zen_drag_FL AndAlso sentaku = 0 AndAlso Math.Abs(px - mouseIchiX) <= Size_x / 2 AndAlso Math.Abs(py - mouseIchiY) <= Size_y / 2 Then
+                        sentaku = 1
+                        sentakuNO = i
+                    End If
+                    If Not drag_FL AndAlso Not Zen_drag_FL AndAlso sentaku = 0 AndAlso mouseIchiX >= intWaku(9, i) * Size_x AndAlso mouseIchiX <= intWaku(10, i) * Size_x AndAlso
+                        mouseIchiY >= intWaku(11, i) * Size_y AndAlso mouseIchiY <= intWaku(12, i) * Size_y Then
+                        Zen_sentaku = ksentaku_No
+                    End If
+                End If
+            Next
+            If sentaku = 1 Then Zen_sentaku = 0
+            p.Dispose()
+        End If
+    End Sub
+
     '#マウスエンター時
     Private Sub PictureBox1_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.MouseEnter
 

@@ -246,6 +246,226 @@ Shuryo:
         s_waku()
     End Sub
 
+    '枠(キャンバス)の表示　マス目を描いた透明のBitmapをPictureBox1に渡す
+    Public Sub s_waku()
+        With Form1
+            Dim bmp As New Bitmap(X_waku * Size_x + 1, Y_waku * Size_y + 1)
+            If Not .masme_Fl Then
+                Dim g As Graphics = Graphics.FromImage(bmp)
+                Dim p As New Pen(Color.LightGray, 1)
+                For i As Integer = 0 To X_waku
+                    g.DrawLine(p, i * Size_x, 0, i * Size_x, Y_waku * Size_y)
+                Next
+                For i As Integer = 0 To Y_waku
+                    g.DrawLine(p, 0, i * Size_y, X_waku * Size_x, i * Size_y)
+                Next
+                p.Dispose()
+                g.Dispose()
+            End If
+            Dim mae As Image = .PictureBox1.Image
+            .PictureBox1.Image = bmp
+            If mae IsNot Nothing Then mae.Dispose()
+            .PictureBox1.Invalidate()
+        End With
+    End Sub
+
+    '図表全体の描画(名前・年月、囲み線、文字、図形)　キャンバスと出力画面で共通
+    Public Sub s_Hyoji(ByVal g As Graphics)
+        g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
+        With Form1
+            Dim nFont As New Font("MS UI Gothic", 12 * S, FontStyle.Bold)
+            g.DrawString(.TextBox1.Text, nFont, Brushes.Black, 4 * S, 4 * S)
+            g.DrawString(.TextBox3.Text, nFont, Brushes.Black, 4 * S, 4 * S + nFont.GetHeight(g))
+            nFont.Dispose()
+        End With
+
+        '囲み線　同じ番号の続く列が一つのグループ
+        Dim i As Integer = 1
+        Do While i <= UBound(intWaku, 2)
+            Dim no As Single = intWaku(0, i)
+            Dim pts As New List(Of PointF)
+            Dim k As Integer = 0
+            Do While i <= UBound(intWaku, 2) AndAlso intWaku(0, i) = no
+                If intWaku(3, i) = 0 Then
+                    If pts.Count = 0 Then k = i
+                    pts.Add(New PointF(intWaku(1, i) * Size_x, intWaku(2, i) * Size_y))
+                End If
+                i += 1
+            Loop
+            If pts.Count >= 2 Then s_Sen(g, pts, k)
+        Loop
+
+        For i = 1 To UBound(strMoji, 2)
+            If Val(strMoji(3, i)) = 0 Then
+                s_Moji(g, strMoji(0, i), Val(strMoji(1, i)) * Size_x, Val(strMoji(2, i)) * Size_y, strMoji(9, i), Val(strMoji(8, i)), CBool(strMoji(10, i)), CBool(strMoji(11, i)),
+                       Color.FromArgb(Val(strMoji(4, i)), Val(strMoji(5, i)), Val(strMoji(6, i))))
+            End If
+        Next
+
+        For i = 1 To UBound(intData, 2)
+            If intData(3, i) = 0 Then
+                s_Zukei(g, intData(0, i), intData(1, i) * Size_x, intData(2, i) * Size_y, Size_x,
+                        Color.FromArgb(intData(4, i), intData(5, i), intData(6, i)), intData(8, i) * S, intData(9, i), intData(10, i), intData(11, i))
+            End If
+        Next
+    End Sub
+
+    '囲み線・自由線の一グループ(k はその最初の表示点の列)
+    Private Sub s_Sen(ByVal g As Graphics, ByVal pts As List(Of PointF), ByVal k As Integer)
+        Dim iro As Color = Color.FromArgb(intWaku(4, k), intWaku(5, k), intWaku(6, k))
+        Dim p As New Pen(iro, intWaku(8, k) * S)
+        If intWaku(14, k) = 2 Then p.DashStyle = Drawing2D.DashStyle.Dot
+        If intWaku(14, k) = 3 Then p.DashStyle = Drawing2D.DashStyle.DashDot
+        Dim tension As Single = intWaku(15, k) / 10
+        Dim tojiru As Boolean = pts.Count >= 3 AndAlso pts(0) = pts(pts.Count - 1)
+
+        If intWaku(18, k) = 1 Then
+            '対立関係線　各区間をジグザグに
+            Dim z As New List(Of PointF)
+            z.Add(pts(0))
+            For j As Integer = 1 To pts.Count - 1
+                Dim dx As Single = pts(j).X - pts(j - 1).X
+                Dim dy As Single = pts(j).Y - pts(j - 1).Y
+                Dim nagasa As Single = CSng(Math.Sqrt(dx * dx + dy * dy))
+                Dim n As Integer = Math.Max(2, CInt(nagasa / (Size_x / 2)))
+                For m As Integer = 1 To n - 1
+                    Dim h As Single = If(m Mod 2 = 1, 1, -1) * Size_x / 4 / Math.Max(nagasa, 1)
+                    z.Add(New PointF(pts(j - 1).X + dx * m / n - dy * h, pts(j - 1).Y + dy * m / n + dx * h))
+                Next
+                z.Add(pts(j))
+            Next
+            g.DrawLines(p, z.ToArray())
+        ElseIf tojiru Then
+            Dim wa() As PointF = pts.GetRange(0, pts.Count - 1).ToArray()
+            If intWaku(16, k) = 1 Then
+                Dim b As New SolidBrush(Color.FromArgb(50, iro))
+                If tension = 0 Then g.FillPolygon(b, wa) Else g.FillClosedCurve(b, wa, Drawing2D.FillMode.Alternate, tension)
+                b.Dispose()
+            End If
+            If tension = 0 Then g.DrawPolygon(p, wa) Else g.DrawClosedCurve(p, wa, tension, Drawing2D.FillMode.Alternate)
+        Else
+            If intWaku(17, k) >= 1 Then p.CustomEndCap = New Drawing2D.AdjustableArrowCap(4, 4)
+            If intWaku(17, k) = 2 Then p.CustomStartCap = New Drawing2D.AdjustableArrowCap(4, 4)
+            If tension = 0 Then g.DrawLines(p, pts.ToArray()) Else g.DrawCurve(p, pts.ToArray(), tension)
+        End If
+        p.Dispose()
+    End Sub
+
+    '文字列の描画(縦書きは右の列から)
+    Public Sub s_Moji(ByVal g As Graphics, ByVal moji As String, ByVal x As Single, ByVal y As Single, ByVal fontName As String,
+                      ByVal size As Single, ByVal futoji As Boolean, ByVal tategaki As Boolean, ByVal iro As Color)
+        If size <= 0 Then size = 12
+        Dim f As New Font(fontName, size * S, If(futoji, FontStyle.Bold, FontStyle.Regular))
+        Dim b As New SolidBrush(iro)
+        Dim sf As New StringFormat()
+        If tategaki Then sf.FormatFlags = StringFormatFlags.DirectionVertical
+        g.DrawString(moji, f, b, x, y, sf)
+        sf.Dispose()
+        b.Dispose()
+        f.Dispose()
+    End Sub
+
+    '図形の描画　(x, y) 基準点、u 単位の長さ、ren は zu_Renn、kata は katachi_ren
+    Public Sub s_Zukei(ByVal g As Graphics, ByVal shape As Integer, ByVal x As Single, ByVal y As Single, ByVal u As Single,
+                       ByVal iro As Color, ByVal futosa As Single, ByVal age As Integer, ByVal kata As Integer, ByVal ren As Integer)
+        Dim p As New Pen(iro, futosa)
+        Dim b As New SolidBrush(iro)
+        Dim kihon As Integer = If(shape > 20, shape - 20, shape)
+        Select Case kihon
+            Case 1, 5
+                g.DrawRectangle(p, x - u, y - u, 2 * u, 2 * u)
+                If kihon = 5 Then g.DrawRectangle(p, x - 0.75F * u, y - 0.75F * u, 1.5F * u, 1.5F * u)
+            Case 2, 6
+                g.DrawEllipse(p, x - u, y - u, 2 * u, 2 * u)
+                If kihon = 6 Then g.DrawEllipse(p, x - 0.75F * u, y - 0.75F * u, 1.5F * u, 1.5F * u)
+            Case 3
+                g.DrawPolygon(p, {New PointF(x, y - u), New PointF(x + u, y), New PointF(x, y + u), New PointF(x - u, y)})
+            Case 4
+                g.DrawPolygon(p, {New PointF(x, y - u), New PointF(x + u, y + u), New PointF(x - u, y + u)})
+            Case 7, 8, 9
+                If kihon = 8 Then p.DashStyle = Drawing2D.DashStyle.Dash
+                If kihon = 9 Then p.DashStyle = Drawing2D.DashStyle.Dot
+                Dim muki As Single = If(shape > 20, 1, -1)
+                For j As Integer = 0 To Math.Max(ren, 1) - 1
+                    g.DrawLine(p, x + 4 * u * j, y + muki * u, x + 4 * u * j, y + muki * 2 * u)
+                Next
+                If ren >= 2 Then g.DrawLine(p, x, y + muki * 2 * u, x + 4 * u * (ren - 1), y + muki * 2 * u)
+            Case 10
+                g.DrawLine(p, x - 0.25F * u, y + 0.5F * u, x + 0.25F * u, y - 0.5F * u)
+                If shape = 30 Then g.DrawEllipse(p, x - 0.2F * u, y - 0.2F * u, 0.4F * u, 0.4F * u)
+            Case 11
+                If shape = 11 Then
+                    g.DrawLine(p, x - 0.4F * u, y + 0.5F * u, x, y - 0.5F * u)
+                    g.DrawLine(p, x, y + 0.5F * u, x + 0.4F * u, y - 0.5F * u)
+                Else
+                    g.DrawLine(p, x - 0.15F * u, y - 0.4F * u, x - 0.15F * u, y + 0.4F * u)
+                    g.DrawLine(p, x + 0.15F * u, y - 0.4F * u, x + 0.15F * u, y + 0.4F * u)
+                End If
+            Case 12
+                If shape = 12 Then
+                    g.FillEllipse(b, x - 0.4F * u, y - 0.4F * u, 0.8F * u, 0.8F * u)
+                Else
+                    g.DrawRectangle(p, x - 0.5F * u, y - 0.5F * u, u, u)
+                    g.DrawLine(p, x - 0.5F * u, y - 0.5F * u, x + 0.5F * u, y + 0.5F * u)
+                    g.DrawLine(p, x + 0.5F * u, y - 0.5F * u, x - 0.5F * u, y + 0.5F * u)
+                End If
+            Case 13
+                Dim h As Single = If(shape = 13, 0.4F, 0.35F) * u
+                If shape = 33 Then g.DrawEllipse(p, x - 0.5F * u, y - 0.5F * u, u, u)
+                g.DrawLine(p, x - h, y - h, x + h, y + h)
+                g.DrawLine(p, x + h, y - h, x - h, y + h)
+            Case 14
+                Dim n As Integer = Math.Max(kata, 1)
+                For j As Integer = 0 To n - 1
+                    g.DrawLine(p, x, y - 2 * u, x + (j - (n - 1) / 2.0F) * 4 * u, y - u)
+                Next
+                If shape = 34 AndAlso n >= 2 Then
+                    g.DrawLine(p, x - (n - 1) * u, y - 1.5F * u, x + (3 - n) * u, y - 1.5F * u)
+                End If
+        End Select
+
+        If shape > 20 AndAlso kihon <= 6 Then
+            '死亡のしるし
+            If Form1.CheckBox7.Checked Then
+                g.DrawLine(p, x, y - u, x, y + u)
+                g.DrawLine(p, x - 0.6F * u, y - 0.4F * u, x + 0.6F * u, y - 0.4F * u)
+            Else
+                g.DrawLine(p, x - u, y - u, x + u, y + u)
+                g.DrawLine(p, x + u, y - u, x - u, y + u)
+            End If
+        End If
+        If kihon <= 6 AndAlso age > 0 Then
+            Dim f As New Font("MS UI Gothic", 0.7F * u, GraphicsUnit.Pixel)
+            Dim sf As New StringFormat()
+            sf.Alignment = StringAlignment.Center
+            sf.LineAlignment = StringAlignment.Center
+            g.DrawString(CStr(age), f, b, x, y, sf)
+            sf.Dispose()
+            f.Dispose()
+        End If
+        b.Dispose()
+        p.Dispose()
+    End Sub
+
+    '図形見本(パレット)　一つのマスは40ピクセル、1段目は1～20、2段目は21～40
+    Public Sub s_Sample()
+        Dim bmp As New Bitmap(800, 80)
+        Dim g As Graphics = Graphics.FromImage(bmp)
+        g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
+        For shape As Integer = 1 To 34
+            If shape Mod 20 >= 1 AndAlso shape Mod 20 <= 14 Then
+                Dim cx As Single = ((shape - 1) Mod 20) * 40 + If(shape Mod 20 = 14, 40, 20)
+                s_Zukei(g, shape, cx, ((shape - 1) \ 20) * 40 + 20, 10, Color.FromArgb(color_R, color_G, color_B), 1, 0, 2, 1)
+            End If
+        Next
+        g.Dispose()
+        With Form1.PictureBox2
+            Dim mae As Image = .Image
+            .Image = bmp
+            If mae IsNot Nothing Then mae.Dispose()
+        End With
+    End Sub
+
     Public Sub s_suuji()
         With Form1
             ' 252 x 36 gives ten 25-pixel columns and two 18-pixel rows, plus the end lines.

@@ -33,6 +33,18 @@ Module Module2
 
     End Sub
 
+    '語登録(Form4)の一覧を単語ファイルに書き込み、メイン画面の一覧に読み直す
+    Public Sub tango_write()
+
+        Dim sw As New StreamWriter(Form1.myPath & "\color\tango.txt", False, Text.Encoding.GetEncoding("UTF-8"))
+        For Each tango As Object In Form4.ListBox1.Items
+            sw.WriteLine(tango)
+        Next
+        sw.Close()
+        tango_In()
+
+    End Sub
+
     '================================================
     Public Sub color_In()
 
