@@ -16,8 +16,9 @@ Friend Module Ui
     Public Answer As String = "OK"
     ''' <summary>Captions and texts of the message boxes answered so far.</summary>
     Public ReadOnly Boxes As New List(Of String)
-    ''' <summary>Answers an open file, print or colour dialog: gets the dialog's form.</summary>
-    Public OnDialog As Action(Of Form)
+    ''' <summary>The file or colour dialog that the next modal window belongs to, and the file name to give it.</summary>
+    Public Dialog As CommonDialog
+    Public DialogFile As String
 
     Public Sub Run(ByVal body As Action)
         SyncLock jobs
@@ -65,6 +66,7 @@ Friend Module Ui
         If Not F.Visible Then F.Show()
         Answer = "OK"
         Boxes.Clear()
+        Dialog = Nothing
         F.新規作成ToolStripMenuItem.PerformClick()
         F.PictureBox1.Focus()
         Application.DoEvents()
@@ -76,8 +78,14 @@ Friend Module Ui
                 Boxes.Add(frm.Text & ":" & CStr(Field(frm, "msgbox_text")))
                 Dim b As Button = frm.Controls.OfType(Of Button).FirstOrDefault(Function(x) x.Text = Answer)
                 If b Is Nothing Then frm.Close() Else b.PerformClick()
-            ElseIf frm.Modal AndAlso OnDialog IsNot Nothing Then
-                OnDialog(frm)
+            ElseIf Dialog IsNot Nothing AndAlso Field(Dialog, "form") Is frm Then
+                If TypeOf Dialog Is FileDialog Then
+                    CType(Field(Dialog, "fileNameComboBox"), ComboBox).Text = DialogFile
+                    CType(Field(Dialog, "openSaveButton"), Button).PerformClick()
+                Else
+                    CType(Field(Dialog, "okButton"), Button).PerformClick()
+                End If
+                Dialog = Nothing
             End If
         Next
     End Sub
@@ -93,8 +101,8 @@ Friend Module Ui
     End Function
 
     ''' <summary>Raises a control's protected On... method, as the window system does.</summary>
-    Public Sub Raise(ByVal c As Control, ByVal name As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {e})
+    Public Sub Raise(ByVal c As Object, ByVal name As String, ByVal e As EventArgs)
+        c.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {e})
     End Sub
 
     ''' <summary>The mouse enters the canvas, moves to (x, y) pixels and rests, so the canvas repaints.</summary>
