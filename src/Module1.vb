@@ -351,16 +351,24 @@ Shuryo:
         p.Dispose()
     End Sub
 
-    '文字列の描画(縦書きは右の列から)
+    '文字列の描画(縦書きは一行目を右の列に)
     Public Sub s_Moji(ByVal g As Graphics, ByVal moji As String, ByVal x As Single, ByVal y As Single, ByVal fontName As String,
                       ByVal size As Single, ByVal futoji As Boolean, ByVal tategaki As Boolean, ByVal iro As Color)
         If size <= 0 Then size = 12
         Dim f As New Font(fontName, size * S, If(futoji, FontStyle.Bold, FontStyle.Regular))
         Dim b As New SolidBrush(iro)
-        Dim sf As New StringFormat()
-        If tategaki Then sf.FormatFlags = StringFormatFlags.DirectionVertical
-        g.DrawString(moji, f, b, x, y, sf)
-        sf.Dispose()
+        If tategaki Then
+            '一行を一列に、一字ずつ下へ
+            Dim gyo() As String = Split(moji, vbCrLf)
+            Dim h As Single = f.GetHeight(g)
+            For c As Integer = 0 To UBound(gyo)
+                For k As Integer = 0 To gyo(c).Length - 1
+                    g.DrawString(gyo(c).Substring(k, 1), f, b, x + (UBound(gyo) - c) * h, y + k * h)
+                Next
+            Next
+        Else
+            g.DrawString(moji, f, b, x, y)
+        End If
         b.Dispose()
         f.Dispose()
     End Sub

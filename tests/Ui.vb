@@ -67,6 +67,7 @@ Friend Module Ui
         Answer = "OK"
         Boxes.Clear()
         Dialog = Nothing
+        F.RadioButton1.Checked = True
         F.新規作成ToolStripMenuItem.PerformClick()
         F.PictureBox1.Focus()
         Application.DoEvents()
