@@ -203,7 +203,7 @@ Partial Public Class Form1
                 For i = UBound(strMoji, 2) To 1 Step -1
                     '		文字変更
                     If strMoji(11, i) Then
-                        If CheckBox2.Checked = True And strMoji(3, i) = 0 Then
+                        If CheckBox2.Checked = True And strMoji(3, i) = 0 And moji_sentakuNo > 0 Then
                             strMoji(3, moji_sentakuNo) = 2
                             intKeshi_Moji += 1
                             strMoji(7, moji_sentakuNo) = intKeshi_Moji
@@ -215,7 +215,7 @@ Partial Public Class Form1
                             Exit For
                         End If
                     Else
-                        If CheckBox2.Checked = True And strMoji(3, i) = 0 Then
+                        If CheckBox2.Checked = True And strMoji(3, i) = 0 And moji_sentakuNo > 0 Then
                             strMoji(3, moji_sentakuNo) = 2
                             intKeshi_Moji += 1
                             strMoji(7, moji_sentakuNo) = intKeshi_Moji
@@ -232,7 +232,8 @@ Partial Public Class Form1
                 H = 0
                 '   領域処理
                 If CheckBox2.Checked = True Then
-                    ' The stamp increases on every delete click, even one that hits nothing.
+                    ' The stamp increases on every delete click; a click that hits nothing gives it
+                    ' back below, so restore still finds the newest erased group.
                     intKeshi_Sen += 1
                 End If
                 For i = UBound(intWaku, 2) To 1 Step -1
@@ -262,13 +263,14 @@ Partial Public Class Form1
                         End If
                     End If
                 Next
+                If CheckBox2.Checked = True And H = 0 Then intKeshi_Sen -= 1
 
             Else
 
                 H = 0
 
                 For k = UBound(intData, 2) To 1 Step -1
-                    If CheckBox2.Checked = True And intData(3, k) = 0 And H = 0 Then
+                    If CheckBox2.Checked = True And intData(3, k) = 0 And H = 0 And zu_sentakuNo > 0 Then
                         intData(3, zu_sentakuNo) = 2
                         intKeshi += 1
                         intData(7, zu_sentakuNo) = intKeshi
