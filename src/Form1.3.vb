@@ -74,16 +74,16 @@ Partial Public Class Form1
 
         ' openfilename holds a bare file name here. When it is empty the check tests the folder
         ' path, returns False, and the user is sent to the new-file dialog.
-        If System.IO.File.Exists(myPath & "\data\" & openfilename) Then  'file存在してるか？
+        If System.IO.File.Exists(myPath & "\Data\" & openfilename) Then  'file存在してるか？
             Dim yon As String = MessageBox.Show("上書きしますか？" & vbCrLf & "ﾌｧｲﾙ名称:" & openfilename, "保存", MessageBoxButtons.OKCancel)
             ' 2 is DialogResult.Cancel.
             If yon = 2 Then Exit Sub
             ' openfilename becomes a full path only for the write. s_Kakikomi cuts it back to the
             ' name.
-            openfilename = myPath & "\data\" & openfilename
+            openfilename = myPath & "\Data\" & openfilename
             s_Kakikomi()
 
-        ElseIf Not System.IO.File.Exists(myPath & "\data\" & openfilename) Then
+        ElseIf Not System.IO.File.Exists(myPath & "\Data\" & openfilename) Then
             Dim yon As String = MessageBox.Show("上書きファイルがありません。新規保存となりますがよろしいですか？", "保存", MessageBoxButtons.OKCancel)
             If yon = 2 Then Exit Sub
             s_sinkidatahozon()
@@ -150,7 +150,7 @@ Partial Public Class Form1
         ' -1 marks unsaved changes. The open handler checks it before discarding work.
         dataSaveFlug = 0
 
-        ' Dir keeps only the file name. s_datahozon later rebuilds the full path from myPath\data,
+        ' Dir keeps only the file name. s_datahozon later rebuilds the full path from myPath\Data,
         ' so a file saved elsewhere is treated as missing there.
         openfilename = Dir(openfilename, FileAttribute.Normal)
 

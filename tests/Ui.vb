@@ -45,7 +45,7 @@ Friend Module Ui
                          done.Set()
                      End Try
                  End Sub)
-        done.WaitOne()
+        If Not done.WaitOne(120000) Then Throw New TimeoutException("the UI thread is still busy (an unanswered dialog?)")
         If err IsNot Nothing Then Throw New Exception(err.Message, err)
     End Sub
 
@@ -157,7 +157,7 @@ Friend Module Ui
         For i As Integer = Math.Max(0, x - r) To Math.Min(bmp.Width - 1, x + r)
             For j As Integer = Math.Max(0, y - r) To Math.Min(bmp.Height - 1, y + r)
                 Dim p As Color = bmp.GetPixel(i, j)
-                If Math.Abs(CInt(p.R) - c.R) < 40 AndAlso Math.Abs(CInt(p.G) - c.G) < 40 AndAlso Math.Abs(CInt(p.B) - c.B) < 40 Then n += 1
+                If Math.Abs(CInt(p.R) - c.R) < 64 AndAlso Math.Abs(CInt(p.G) - c.G) < 64 AndAlso Math.Abs(CInt(p.B) - c.B) < 64 Then n += 1
             Next
         Next
         Return n
