@@ -92,8 +92,8 @@ Public Class FormTests
                        Assert.Equal({7, 14}, {F.TrackBar2.Value, Size_x})
                        Assert.Equal(Color.FromArgb(0, 0, 255).ToArgb(), F.PictureBox1.BackColor.ToArgb())
                    Finally
-                       Global.genogram.My.MySettings.Default.Reset()
                        F.Close()
+                       Global.genogram.My.MySettings.Default.Reset()
                        F.Show()
                    End Try
                End Sub)

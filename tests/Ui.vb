@@ -68,6 +68,7 @@ Friend Module Ui
         Boxes.Clear()
         Dialog = Nothing
         F.RadioButton1.Checked = True
+        F.ToolStripMenuItem1.PerformClick()
         F.新規作成ToolStripMenuItem.PerformClick()
         F.PictureBox1.Focus()
         Application.DoEvents()
