@@ -51,6 +51,24 @@ Public Class EditTests
     End Sub
 
     <Fact>
+    Public Sub HitTestFindsTheNewestItemUnderThePointerAndNoneWhilePlacing()
+        Ui.Run(Sub()
+                   Palette(1)
+                   ClickGrid(10, 10)
+                   ClickGrid(11, 10)
+                   ClickGrid(11, 10)
+                   Assert.Equal(3, UBound(intData, 2))
+                   Assert.Equal(Cursors.Default, F.Cursor)
+                   F.CheckBox2.Checked = True
+                   ClickAt(10 * Size_x + Size_x \ 2, 10 * Size_y)
+                   Assert.Equal({0.0F, 0, 2}, {intData(3, 1), intData(3, 2), intData(3, 3)})
+                   ClickAt(10 * Size_x + Size_x \ 2, 10 * Size_y)
+                   Assert.Equal({0.0F, 2, 2}, {intData(3, 1), intData(3, 2), intData(3, 3)})
+                   F.CheckBox2.Checked = False
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub EraserTakesTheClickedItemAndRestoreBringsBackTheNewestFirst()
         Ui.Run(Sub()
                    Palette(1)
