@@ -32,9 +32,7 @@ Public Class EditTests
     Public Sub MoveModeSelectsAGroupThenDragsOnePointOrTheWholeGroup()
         Ui.Run(Sub()
                    F.CheckBox4.Checked = True
-                   For Each p As Point In {New Point(5, 5), New Point(10, 5), New Point(10, 10), New Point(5, 5)}
-                       ClickGrid(p.X, p.Y)
-                   Next
+                   Points(5, 5, 10, 5, 10, 10, 5, 5)
                    F.CheckBox11.Checked = True
                    ClickGrid(8, 6)
                    MoveTo(10 * Size_x + 2, 10 * Size_y + 2)
@@ -90,9 +88,7 @@ Public Class EditTests
 
                    F.CheckBox2.Checked = False
                    F.CheckBox4.Checked = True
-                   For Each p As Point In {New Point(5, 5), New Point(10, 5), New Point(10, 10), New Point(5, 5)}
-                       ClickGrid(p.X, p.Y)
-                   Next
+                   Points(5, 5, 10, 5, 10, 10, 5, 5)
                    F.CheckBox2.Checked = True
                    ClickGrid(7, 6)
                    Assert.True(Enumerable.Range(1, 4).All(Function(i) intWaku(3, i) = 2))

@@ -28,9 +28,7 @@ Public Class FileTests
                    F.Button6.PerformClick()
                    ClickGrid(5, 5)
                    F.CheckBox4.Checked = True
-                   For Each p As Point In {New Point(20, 5), New Point(25, 5), New Point(25, 10), New Point(20, 5)}
-                       ClickGrid(p.X, p.Y)
-                   Next
+                   Points(20, 5, 25, 5, 25, 10, 20, 5)
                    F.CheckBox4.Checked = False
                    Dim before As String = Snapshot()
 

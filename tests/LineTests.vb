@@ -1,11 +1,5 @@
 Public Class LineTests
 
-    Private Shared Sub Points(ParamArray p() As Integer)
-        For k As Integer = 0 To p.Length - 1 Step 2
-            ClickGrid(p(k), p(k + 1))
-        Next
-    End Sub
-
     <Fact>
     Public Sub ClickBackAtTheStartClosesTheEnclosureAndRightClickEndsAnOpenLine()
         Ui.Run(Sub()

@@ -126,6 +126,13 @@ Friend Module Ui
         ClickAt(gx * Size_x, gy * Size_y, b)
     End Sub
 
+    ''' <summary>Clicks on the grid points (x1, y1), (x2, y2), ... in turn.</summary>
+    Public Sub Points(ParamArray p() As Integer)
+        For k As Integer = 0 To p.Length - 1 Step 2
+            ClickGrid(p(k), p(k + 1))
+        Next
+    End Sub
+
     ''' <summary>A press at (x1, y1), a drag in steps to (x2, y2) and the release there.</summary>
     Public Sub Drag(ByVal x1 As Integer, ByVal y1 As Integer, ByVal x2 As Integer, ByVal y2 As Integer)
         MoveTo(x1, y1)
