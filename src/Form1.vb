@@ -377,7 +377,7 @@ Partial Public Class Form1
             If Not (CheckBox2.Checked OrElse CheckBox8.Checked OrElse CheckBox11.Checked) Then
                 '入力モードのプレビュー
                 If CheckBox3.Checked Then
-                    If moji_FL Then s_Moji(g, TextBox2.Text, set_X * Size_x, set_Y * Size_y, ComboBox2.Text, Val(ComboBox3.Text), CheckBox6.Checked, CheckBox5.Checked, iro)
+                    If moji_FL Then s_Moji(g, Replace(Replace(TextBox2.Text, vbCrLf, vbLf), vbLf, vbCrLf), set_X * Size_x, set_Y * Size_y, ComboBox2.Text, Val(ComboBox3.Text), CheckBox6.Checked, CheckBox5.Checked, iro)
                 ElseIf CheckBox4.Checked Then
                     If waku_Write_on Then
                         Dim L As Integer = UBound(intWaku, 2)

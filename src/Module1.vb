@@ -166,7 +166,8 @@ Shuryo:
         '====文字列描画======================
         With Form1
             ReDim Preserve strMoji(13, UBound(strMoji, 2) + 1)
-            strMoji(0, UBound(strMoji, 2)) = .TextBox2.Text
+            ' A line break typed in the box (LF alone under Mono) is stored as one CRLF.
+            strMoji(0, UBound(strMoji, 2)) = Replace(Replace(.TextBox2.Text, vbCrLf, vbLf), vbLf, vbCrLf)
             ' Coordinates are stored as text here and read back with Val in s_Off_set.
             strMoji(1, UBound(strMoji, 2)) = set_X
             strMoji(2, UBound(strMoji, 2)) = set_Y
@@ -185,7 +186,7 @@ Shuryo:
             Dim iRow As Integer = 0
             ' Only CRLF splits lines. Example: "ab", "", "cde" gives a longest length of 3 and 2
             ' non-empty lines.
-            sgmArr = Split(.TextBox2.Text, vbCrLf)
+            sgmArr = Split(strMoji(0, UBound(strMoji, 2)), vbCrLf)
             For i = 0 To UBound(sgmArr)
                 If sgmArr(i).Length > Mojilen Then Mojilen = sgmArr(i).Length
                 If sgmArr(i) <> "" Then iRow += 1
@@ -346,7 +347,11 @@ Shuryo:
         Else
             If intWaku(17, k) >= 1 Then p.CustomEndCap = New Drawing2D.AdjustableArrowCap(4, 4)
             If intWaku(17, k) = 2 Then p.CustomStartCap = New Drawing2D.AdjustableArrowCap(4, 4)
-            If tension = 0 Then g.DrawLines(p, pts.ToArray()) Else g.DrawCurve(p, pts.ToArray(), tension)
+            'libgdiplus draws the arrow caps on a path only
+            Dim path As New Drawing2D.GraphicsPath()
+            If tension = 0 Then path.AddLines(pts.ToArray()) Else path.AddCurve(pts.ToArray(), tension)
+            g.DrawPath(p, path)
+            path.Dispose()
         End If
         p.Dispose()
     End Sub

@@ -48,9 +48,13 @@ Public Class LineTests
                    Points(20, 5, 30, 5)
                    ClickGrid(30, 15, MouseButtons.Right)
                    F.CheckBox13.Checked = False
-                   F.RadioButton13.Checked = True
                    F.TrackBar2.Value = 3
                    Raise(F.TrackBar2, "OnScroll", EventArgs.Empty)
+                   F.RadioButton9.Checked = True
+                   F.RadioButton14.Checked = True
+                   Points(35, 5, 40, 5)
+                   ClickGrid(40, 10, MouseButtons.Right)
+                   F.RadioButton13.Checked = True
                    Assert.Equal({1.0F, 2, 5, 0, 0}, {intWaku(16, 1), intWaku(14, 1), intWaku(15, 1), intWaku(17, 1), intWaku(18, 1)})
                    Assert.Equal({0.0F, 1, 0, 2, 1}, {intWaku(16, 5), intWaku(14, 5), intWaku(15, 5), intWaku(17, 5), intWaku(18, 5)})
                    Dim u As Integer = Size_x
@@ -61,6 +65,8 @@ Public Class LineTests
                    Assert.Equal(0, Count(bmp, Color.Blue, 10 * u, 5 * u, 1))
                    '対立関係線はジグザグ：直線の上下に線がある
                    Assert.True(Count(bmp, Color.Black, 25 * u, 5 * u - u \ 4, 2) + Count(bmp, Color.Black, 25 * u, 5 * u + u \ 4, 2) > 0)
+                   '曲線率 30 % の点線でも終点に矢印(塗られた三角)
+                   Assert.True(Count(bmp, Color.Black, 40 * u, 10 * u - 4, 2) > 12)
                    F.CheckBox4.Checked = False
                End Sub)
     End Sub

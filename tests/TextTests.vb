@@ -18,12 +18,14 @@ Public Class TextTests
                    F.Button3.PerformClick()
                    Assert.Equal("", F.TextBox2.Text)
                    Assert.True(F.moji_FL)
-                   F.TextBox2.Text = "母" & vbCrLf & "長女"
+                   'Mono の複数行ボックスは Enter を LF だけで渡す
+                   F.TextBox2.Text = "母" & vbLf & "長女"
                    F.Button6.PerformClick()
                    F.CheckBox5.Checked = True
                    MoveTo(20 * Size_x, 5 * Size_y)
                    Raise(F, "OnKeyUp", New KeyEventArgs(Keys.Enter))
                    Assert.Equal({"20", "5", "True", "2", "2"}, {strMoji(1, 2), strMoji(2, 2), strMoji(11, 2), strMoji(12, 2), strMoji(13, 2)})
+                   Assert.Equal("母" & vbCrLf & "長女", strMoji(0, 2))
                    '縦書き：2列が右から左へ、1列目の下に「女」はない
                    Dim bmp As Bitmap = Canvas()
                    Assert.True(Count(bmp, Color.Black, 20 * Size_x + 12, 5 * Size_y + 45, 12) > 0)
