@@ -104,9 +104,6 @@ Partial Public Class Form1
         ComboBox3.Items.Add(28)                 '文字の大きさ
         ComboBox3.Items.Add(32)                 '文字の大きさ
         ' --------フォントのComboBoxです
-        For Each FontName As FontFamily In FontFamily.Families
-            ComboBox2.Items.Add(FontName.Name)
-        Next FontName
         'このプロパティを OwnerDrawFixed にすることで、明示的にデザインする事ができます。
         CheckBox6.Checked = My.Settings.ftoji                       'フォントの太字
         ComboBox2.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
@@ -330,7 +327,7 @@ Partial Public Class Form1
             ' to 1, and the rest stay as they are. If none is found, nothing changes but the grid
             ' is still redrawn.
             L = UBound(strMoji, 2)
-            While L >= 0
+            While L >= 1
                 If CDbl(strMoji(3, L)) = 0 Then
                     strMoji(3, L) = CStr(1)
                     Exit While
@@ -339,7 +336,7 @@ Partial Public Class Form1
             End While
         ElseIf CheckBox4.Checked = True Then        '線を選択している
             L = UBound(intWaku, 2)
-            While L >= 0
+            While L >= 1
                 ' A line column qualifies only if it belongs to the current group intWaku_No. Row
                 ' 13 set to 99 ends the group, so the next paste starts group intWaku_No + 1.
                 If intWaku(3, L) = 0 And intWaku(0, L) = intWaku_No Then
@@ -357,7 +354,7 @@ Partial Public Class Form1
             End While
         Else                                         '図表を線引きをしている
             L = UBound(intData, 2)
-            While L >= 0
+            While L >= 1
                 If intData(3, L) = 0 Then
                     intData(3, L) = CSng(1)
                     Exit While

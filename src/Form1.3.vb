@@ -104,8 +104,9 @@ Partial Public Class Form1
             False, System.Text.Encoding.GetEncoding("shift_jis"))
 
         ' Header record: name, TextBox3, canvas width and height, zoom in percent, format tag, and
-        ' background RGB. For example, S = 1.25 is written as 125.
-        strText = TextBox1.Text & "," & TextBox3.Text & "," & X_waku & "," & Y_waku & "," & CInt(S * 100) & ",jyenog3," & Ba_color_R & "," & ba_color_G & "," & ba_color_B & "," & vbCrLf
+        ' background RGB. For example, S = 1.25 is written as 125. Line breaks and commas in the
+        ' name and TextBox3 take the same markers as texts below.
+        strText = TextBox1.Text.Replace(vbCrLf, "xxhcr").Replace(vbLf, "xxhcr").Replace(",", "xxcama") & "," & TextBox3.Text.Replace(vbCrLf, "xxhcr").Replace(vbLf, "xxhcr").Replace(",", "xxcama") & "," & X_waku & "," & Y_waku & "," & CInt(S * 100) & ",jyenog3," & Ba_color_R & "," & ba_color_G & "," & ba_color_B & "," & vbCrLf
         ' Index 0 of each array is never used, so records start at 1. Only rows whose column 3 is
         ' 0 are saved, and column 7 is always written as 0.
         For c = 1 To intWaku.GetUpperBound(1)
@@ -222,8 +223,8 @@ Partial Public Class Form1
                         ' Jumps past the record loop but still closes the reader and redraws.
                         GoTo FileClose
                     End If
-                    TextBox1.Text = dList(0)
-                    TextBox3.Text = dList(1)
+                    TextBox1.Text = dList(0).Replace("xxhcr", vbCrLf).Replace("xxcama", ",")
+                    TextBox3.Text = dList(1).Replace("xxhcr", vbCrLf).Replace("xxcama", ",")
                     X_waku = CInt(dList(2))
                     ComboBox1.Text = X_waku
                     Y_waku = CInt(dList(3))
@@ -254,18 +255,18 @@ Partial Public Class Form1
                         ' laid out as (field, record).
                         ReDim Preserve intWaku(18, i) '枠線書き込み
                         intWaku(0, i) = CInt(dList(1)) '通し番号
-                        intWaku(1, i) = CInt(dList(2))  'ｎoX座標
-                        intWaku(2, i) = CInt(dList(3)) 'ｎoY座標
+                        intWaku(1, i) = CSng(dList(2))  'ｎoX座標
+                        intWaku(2, i) = CSng(dList(3)) 'ｎoY座標
                         intWaku(3, i) = CInt(dList(4)) '空き番号(1だと結合)
                         intWaku(4, i) = CInt(dList(5)) '始X座標
                         intWaku(5, i) = CInt(dList(6)) '始Y座標
                         intWaku(6, i) = CInt(dList(7)) '終了X座標
                         intWaku(7, i) = CInt(dList(8)) '終了Y座標
                         intWaku(8, i) = CInt(dList(9))  'jena3用空き番号情報
-                        intWaku(9, i) = CInt(dList(10))  '線type
-                        intWaku(10, i) = CInt(dList(11))  '線色R
-                        intWaku(11, i) = CInt(dList(12))   '線色G
-                        intWaku(12, i) = CInt(dList(13))    '線色B
+                        intWaku(9, i) = CSng(dList(10))  '線type
+                        intWaku(10, i) = CSng(dList(11))  '線色R
+                        intWaku(11, i) = CSng(dList(12))   '線色G
+                        intWaku(12, i) = CSng(dList(13))    '線色B
                         intWaku(13, i) = CInt(dList(14)) '上点 t/f
                         intWaku(14, i) = CInt(dList(15)) '上点 X
                         intWaku(15, i) = CInt(dList(16)) '上点 Y
@@ -374,6 +375,7 @@ FileClose:
             PictureBox1.BackColor = Color.FromArgb(Ba_color_R, ba_color_G, ba_color_B)
 
         Catch ex As Exception
+            If Not strReader Is Nothing Then strReader.Close()
             MessageBox.Show(ex.Message & "適用不可のファイルを開いてる。")
         End Try
 
@@ -404,6 +406,7 @@ FileClose:
             CheckBox3.Checked = False
             CheckBox4.Checked = False
             CheckBox10.Checked = False
+            CheckBox9.Checked = True
             GroupBox6.BackColor = Color.LightGreen
         Else
             CheckBox9.Text = " 名前入力OFF"

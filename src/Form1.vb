@@ -93,12 +93,12 @@ Partial Public Class Form1
             If drag_FL Then
                 ' The dropped point snaps to the mouse position in grid units, rounded to 0.1.
                 intWaku(1, sentakuNO) = Math.Round((mouseIchiX / Size_x), 1, MidpointRounding.AwayFromZero)
-                intWaku(2, sentakuNO) = Math.Round((mouseIchiY / Size_x), 1, MidpointRounding.AwayFromZero)
+                intWaku(2, sentakuNO) = Math.Round((mouseIchiY / Size_y), 1, MidpointRounding.AwayFromZero)
 
-                Dim MnX As Integer = 60
-                Dim MnY As Integer = 60
-                Dim MxX As Integer = 0
-                Dim MxY As Integer = 0
+                Dim MnX As Single = 60
+                Dim MnY As Single = 60
+                Dim MxX As Single = 0
+                Dim MxY As Single = 0
                 Dim i As Integer
 
                 '選択領域に限定した場合サイズを再設定する
@@ -159,7 +159,7 @@ Partial Public Class Form1
             End If
             If CheckBox10.Checked And CheckBox2.Checked = False And CheckBox8.Checked = False Then
                 '図形変更
-                If intShape > 15 Then
+                If intShape > 20 Then
                     ' Adding or subtracting 20 swaps between the two palette rows in the same
                     ' column. 14 and 34 pair the same way, and 15 never reaches here.
                     intShape -= 20
@@ -541,7 +541,7 @@ Partial Public Class Form1
         Dim myB As New SolidBrush(Color.FromArgb(100, color_R, color_G, color_B))
 
         '図形表示
-        If intShape > 15 Then
+        If intShape > 20 Then
             If intShape = 34 Then
                 e.Graphics.FillRectangle(myB, (intShape - 21) * 40, 40, 80, 40)
             Else

@@ -519,6 +519,7 @@ Shuryo:
             p.Dispose()
             b_Font.Dispose()
             s_Font.Dispose()
+            g.Dispose()
 
         End With
 

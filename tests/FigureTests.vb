@@ -14,6 +14,9 @@ Public Class FigureTests
                    Assert.Equal(0, Count(bmp, Color.Red, 10 * Size_x, 10 * Size_y, 3))
                    ClickGrid(20, 10, MouseButtons.Right)
                    Assert.Equal(22, intShape)
+                   Palette(16)
+                   ClickGrid(20, 10, MouseButtons.Right)
+                   Assert.Equal(36, intShape)
                    Assert.Equal(n, UBound(intData, 2))
                    F.RadioButton1.Checked = True
                End Sub)

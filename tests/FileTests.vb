@@ -19,8 +19,8 @@ Public Class FileTests
                    Directory.CreateDirectory("Data")
                    Dim name As String = "家族" & Guid.NewGuid().ToString("N") & ".txt"
                    Dim path As String = IO.Path.Combine(F.myPath, "Data", name)
-                   F.TextBox1.Text = "山田家"
-                   F.TextBox3.Text = "2026年"
+                   F.TextBox1.Text = "山田,家"
+                   F.TextBox3.Text = "2026年" & vbLf & "12月"
                    Palette(2)
                    ClickGrid(10, 10)
                    F.CheckBox3.Checked = True
@@ -29,13 +29,17 @@ Public Class FileTests
                    ClickGrid(5, 5)
                    F.CheckBox4.Checked = True
                    Points(20, 5, 25, 5, 25, 10, 20, 5)
+                   F.CheckBox11.Checked = True
+                   ClickGrid(22, 6)
+                   Drag(22 * Size_x, 6 * Size_y, 25 * Size_x, 8 * Size_y)
+                   F.CheckBox11.Checked = False
                    F.CheckBox4.Checked = False
                    Dim before As String = Snapshot()
 
                    Ui.Dialog = F.SaveFileDialog1
                    Ui.DialogFile = path
                    F.名前と付けて保存ToolStripMenuItem.PerformClick()
-                   Assert.StartsWith("山田家,2026年,45,30,100,jyenog3,255,255,255,", File.ReadAllLines(path, Text.Encoding.GetEncoding("shift_jis"))(0))
+                   Assert.StartsWith("山田xxcama家,2026年xxhcr12月,45,30,100,jyenog3,255,255,255,", File.ReadAllLines(path, Text.Encoding.GetEncoding("shift_jis"))(0))
                    Assert.Contains(Boxes, Function(b) b.Contains("書き込みしました"))
                    Assert.Equal(0, dataSaveFlug)
 
@@ -45,7 +49,7 @@ Public Class FileTests
                    Ui.DialogFile = path
                    F.開くToolStripMenuItem.PerformClick()
                    Assert.Equal(before, Snapshot())
-                   Assert.Equal("山田家", F.TextBox1.Text)
+                   Assert.Equal({"山田,家", "2026年" & vbCrLf & "12月"}, {F.TextBox1.Text, F.TextBox3.Text})
                    Assert.EndsWith(name, F.Text)
 
                    ClickGrid(30, 10)

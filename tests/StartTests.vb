@@ -11,6 +11,7 @@ Public Class StartTests
                    Next
                    Assert.Equal(File.ReadAllLines("color/tango.txt"), F.ListBox1.Items.Cast(Of String).ToArray())
                    Assert.True(F.f1_Start_FL)
+                   Assert.Equal(New Text.InstalledFontCollection().Families.Count(Function(x) x.IsStyleAvailable(FontStyle.Regular)), F.ComboBox2.Items.Count)
                    Assert.Equal(45 * Size_x + 1, F.PictureBox1.Image.Width)
                End Sub)
     End Sub

@@ -72,7 +72,9 @@ Public Class ViewTests
     <Fact>
     Public Sub NameAndDateShowAtTheTopLeftAndCClearsThem()
         Ui.Run(Sub()
+                   F.CheckBox3.Checked = True
                    F.CheckBox9.Checked = True
+                   Assert.Equal({True, True, False, False}, {F.CheckBox9.Checked, F.GroupBox6.Enabled, F.CheckBox3.Checked, F.CheckBox10.Checked})
                    F.TextBox1.Text = "山田家"
                    F.TextBox3.Text = "2026年12月"
                    Dim bmp As Bitmap = Canvas()
