@@ -75,17 +75,14 @@ Partial Public Class Form1
         ' openfilename holds a bare file name here. When it is empty the check tests the folder
         ' path, returns False, and the user is sent to the new-file dialog.
         If System.IO.File.Exists(myPath & "\Data\" & openfilename) Then  'file存在してるか？
-            Dim yon As String = MessageBox.Show("上書きしますか？" & vbCrLf & "ﾌｧｲﾙ名称:" & openfilename, "保存", MessageBoxButtons.OKCancel)
-            ' 2 is DialogResult.Cancel.
-            If yon = 2 Then Exit Sub
+            If MessageBox.Show("上書きしますか？" & vbCrLf & "ﾌｧｲﾙ名称:" & openfilename, "保存", MessageBoxButtons.OKCancel) = Windows.Forms.DialogResult.Cancel Then Exit Sub
             ' openfilename becomes a full path only for the write. s_Kakikomi cuts it back to the
             ' name.
             openfilename = myPath & "\Data\" & openfilename
             s_Kakikomi()
 
         ElseIf Not System.IO.File.Exists(myPath & "\Data\" & openfilename) Then
-            Dim yon As String = MessageBox.Show("上書きファイルがありません。新規保存となりますがよろしいですか？", "保存", MessageBoxButtons.OKCancel)
-            If yon = 2 Then Exit Sub
+            If MessageBox.Show("上書きファイルがありません。新規保存となりますがよろしいですか？", "保存", MessageBoxButtons.OKCancel) = Windows.Forms.DialogResult.Cancel Then Exit Sub
             s_sinkidatahozon()
 
         End If
@@ -165,8 +162,7 @@ Partial Public Class Form1
 
         ' Opening replaces every array, so unsaved work is lost once the user confirms.
         If dataSaveFlug = -1 Then
-            Dim yon As String = MessageBox.Show("作成データが破棄されますがよろしいでしょうか？ ", "注意", MessageBoxButtons.OKCancel)
-            If yon = 2 Then Exit Sub
+            If MessageBox.Show("作成データが破棄されますがよろしいでしょうか？ ", "注意", MessageBoxButtons.OKCancel) = Windows.Forms.DialogResult.Cancel Then Exit Sub
         End If
 
         Dim selFileName As DialogResult

@@ -6,16 +6,12 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim MsgResult As String
 
         ' -1 marks unsaved work, and the prompt appears only then; the New menu item resets this
         ' to 0.
         If dataSaveFlug = -1 Then
-            MsgResult = CStr(MessageBox.Show("作成データが破棄されますがよろしいでしょうか？ ", "注意", MessageBoxButtons.OKCancel))
-
-            ' MessageBox.Show returns a DialogResult, and CStr turns it into its number, so 2 is
-            ' Cancel and 1 is OK; only Cancel keeps the form open.
-            If CType(MsgResult, Double) = 2 Then
+            ' Only Cancel keeps the form open.
+            If MessageBox.Show("作成データが破棄されますがよろしいでしょうか？ ", "注意", MessageBoxButtons.OKCancel) = Windows.Forms.DialogResult.Cancel Then
                 e.Cancel = True
             End If
         End If
@@ -630,10 +626,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub 新規作成ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 新規作成ToolStripMenuItem.Click
-        Dim MsgResult As String
         If dataSaveFlug = -1 Then
-            MsgResult = CStr(MessageBox.Show("作成データが破棄されますがよろしいでしょうか？ ", "注意", MessageBoxButtons.OKCancel))
-            If CType(MsgResult, Double) = 2 Then
+            If MessageBox.Show("作成データが破棄されますがよろしいでしょうか？ ", "注意", MessageBoxButtons.OKCancel) = Windows.Forms.DialogResult.Cancel Then
                 Exit Sub
             End If
         End If
