@@ -81,12 +81,12 @@ Partial Public Class Form1
         ' color_In must run first to fill color_Data, with R, G and B in rows 0 to 2 and the six
         ' colours in columns 0 to 5. FromArgb raises ArgumentException if a component lies outside
         ' 0 to 255.
-        RadioButton1.BackColor = System.Drawing.Color.FromArgb(CInt(color_Data(0, 0)), CInt(color_Data(1, 0)), CInt(color_Data(2, 0)))
-        RadioButton2.BackColor = System.Drawing.Color.FromArgb(CInt(color_Data(0, 1)), CInt(color_Data(1, 1)), CInt(color_Data(2, 1)))
-        RadioButton3.BackColor = System.Drawing.Color.FromArgb(CInt(color_Data(0, 2)), CInt(color_Data(1, 2)), CInt(color_Data(2, 2)))
-        RadioButton4.BackColor = System.Drawing.Color.FromArgb(CInt(color_Data(0, 3)), CInt(color_Data(1, 3)), CInt(color_Data(2, 3)))
-        RadioButton11.BackColor = System.Drawing.Color.FromArgb(CInt(color_Data(0, 4)), CInt(color_Data(1, 4)), CInt(color_Data(2, 4)))
-        RadioButton12.BackColor = System.Drawing.Color.FromArgb(CInt(color_Data(0, 5)), CInt(color_Data(1, 5)), CInt(color_Data(2, 5)))
+        RadioButton1.BackColor = System.Drawing.Color.FromArgb(color_Data(0, 0), color_Data(1, 0), color_Data(2, 0))
+        RadioButton2.BackColor = System.Drawing.Color.FromArgb(color_Data(0, 1), color_Data(1, 1), color_Data(2, 1))
+        RadioButton3.BackColor = System.Drawing.Color.FromArgb(color_Data(0, 2), color_Data(1, 2), color_Data(2, 2))
+        RadioButton4.BackColor = System.Drawing.Color.FromArgb(color_Data(0, 3), color_Data(1, 3), color_Data(2, 3))
+        RadioButton11.BackColor = System.Drawing.Color.FromArgb(color_Data(0, 4), color_Data(1, 4), color_Data(2, 4))
+        RadioButton12.BackColor = System.Drawing.Color.FromArgb(color_Data(0, 5), color_Data(1, 5), color_Data(2, 5))
 
         ComboBox3.Items.Add(9)                  '文字の大きさ
         ComboBox3.Items.Add(10)                 '文字の大きさ
@@ -325,7 +325,7 @@ Partial Public Class Form1
             L = UBound(strMoji, 2)
             While L >= 1
                 If CDbl(strMoji(3, L)) = 0 Then
-                    strMoji(3, L) = CStr(1)
+                    strMoji(3, L) = "1"
                     Exit While
                 End If
                 L = L - 1
@@ -336,7 +336,7 @@ Partial Public Class Form1
                 ' A line column qualifies only if it belongs to the current group intWaku_No. Row
                 ' 13 set to 99 ends the group, so the next paste starts group intWaku_No + 1.
                 If intWaku(3, L) = 0 And intWaku(0, L) = intWaku_No Then
-                    intWaku(3, L) = CSng(1)
+                    intWaku(3, L) = 1
                     If intWaku(13, L) = 99 Then
                         intWaku_No = intWaku_No + 1
                         moDoshi_Fufa_Fl = True
@@ -352,7 +352,7 @@ Partial Public Class Form1
             L = UBound(intData, 2)
             While L >= 1
                 If intData(3, L) = 0 Then
-                    intData(3, L) = CSng(1)
+                    intData(3, L) = 1
                     Exit While
                 End If
                 L = L - 1
@@ -373,8 +373,8 @@ Partial Public Class Form1
                     ' the entry before it. The loop stops at column 1, so column 0 is never
                     ' cleared here.
                     If CDbl(strMoji(7, L)) = intKeshi_Moji And CDbl(strMoji(3, L)) = 2 Then
-                        strMoji(3, L) = CStr(0)
-                        strMoji(7, L) = CStr(0)
+                        strMoji(3, L) = "0"
+                        strMoji(7, L) = "0"
                         intKeshi_Moji = intKeshi_Moji - 1
                         Exit While
                     End If
@@ -388,8 +388,8 @@ Partial Public Class Form1
                     ' match. Every column with the current number is cleared, and the counter
                     ' drops only once.
                     If intWaku(7, L) = intKeshi_Sen And intWaku(3, L) = 2 Then
-                        intWaku(3, L) = CSng(0)
-                        intWaku(7, L) = CSng(0)
+                        intWaku(3, L) = 0
+                        intWaku(7, L) = 0
                         flug = True
                     End If
                     L = L - 1
@@ -402,8 +402,8 @@ Partial Public Class Form1
                 L = UBound(intData, 2)          '図表の時
                 While L >= 1
                     If intData(7, L) = intKeshi And intData(3, L) = 2 Then
-                        intData(3, L) = CSng(0)
-                        intData(7, L) = CSng(0)
+                        intData(3, L) = 0
+                        intData(7, L) = 0
                         intKeshi = intKeshi - 1
                         Exit While
                     End If
@@ -418,7 +418,7 @@ Partial Public Class Form1
                     ' Outside table mode, delete reverses a paste by turning the highest column in
                     ' state 1 back to 0.
                     If CDbl(strMoji(3, L)) = 1 Then
-                        strMoji(3, L) = CStr(0)
+                        strMoji(3, L) = "0"
                         Exit While
                     End If
                     L = L - 1
@@ -429,7 +429,7 @@ Partial Public Class Form1
                 L = UBound(intData, 2)
                 While L >= 1
                     If intData(3, L) = 1 Then
-                        intData(3, L) = CSng(0)
+                        intData(3, L) = 0
                         Exit While
                     End If
                     L = L - 1
@@ -440,9 +440,9 @@ Partial Public Class Form1
     End Sub
     ' -------------色の選択色を表示
     Private Sub color_Change(ByVal N As Short)
-        color_R = CInt(color_Data(0, N))
-        color_G = CInt(color_Data(1, N))
-        color_B = CInt(color_Data(2, N))
+        color_R = color_Data(0, N)
+        color_G = color_Data(1, N)
+        color_B = color_Data(2, N)
         PictureBox2.Refresh()
         Label11.Text = CStr(N + 1)          'もう何番目かわかるLabelに数値を
         If f1_Start_FL = True Then
@@ -642,8 +642,8 @@ Partial Public Class Form1
         dataSaveFlug = 0
         openfilename = ""
         ' Restore the grid size defaults 45 and 30 set in Form1_Load.
-        ComboBox1.Text = CStr(45)
-        ComboBox4.Text = CStr(30)
+        ComboBox1.Text = "45"
+        ComboBox4.Text = "30"
         CheckBox10.Checked = True
         CheckBox2.Checked = False
         CheckBox8.Checked = False

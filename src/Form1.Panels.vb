@@ -263,7 +263,7 @@ Partial Public Class Form1
         If suu > 0 Then
             ' Same 25 pixel step as the ones hit test, e.g. suu 3 gives x=50.
             kiribanaY = CShort((suu - 1) * 25)
-            e.Graphics.FillRectangle(sbC, kiribanaY, CShort(18), CShort(25), CShort(36))
+            e.Graphics.FillRectangle(sbC, kiribanaY, 18, 25, 36)
         End If
 
         sbC.Dispose()
