@@ -165,15 +165,15 @@ Partial Public Class Form1
             If MessageBox.Show("作成データが破棄されますがよろしいでしょうか？ ", "注意", MessageBoxButtons.OKCancel) = Windows.Forms.DialogResult.Cancel Then Exit Sub
         End If
 
-        Dim selFileName As DialogResult
+        Dim result As DialogResult
 
         OpenFileDialog1.InitialDirectory = myPath & "\Data\"
         OpenFileDialog1.Filter = "テキスト形式(*.txt)|*.txt"
         '--初期のファイル名を指定する
         OpenFileDialog1.FileName = ""
         'ダイアログを表示する
-        selFileName = OpenFileDialog1.ShowDialog()
-        If selFileName = Windows.Forms.DialogResult.OK Then
+        result = OpenFileDialog1.ShowDialog()
+        If result = Windows.Forms.DialogResult.OK Then
             'OKボタンがクリックされたとき、
             '選択されたファイル名を取得できる
             openfilename = OpenFileDialog1.FileName
@@ -191,12 +191,11 @@ Partial Public Class Form1
 
         Dim dList() As String
         Dim strReader As System.IO.StreamReader = Nothing
-        Dim sss, strText As String
+        Dim strText As String
         Dim IntLines, i, ii, i2 As Integer
-        Dim PontType As Short
+        Dim fileType As Short
         Try
             '初期化
-            sss = myFile
             strReader = Nothing
             IntLines = 0
             strText = ""
@@ -206,7 +205,7 @@ Partial Public Class Form1
             ReDim strMoji(13, 0)
             ReDim intWaku(18, 0)
             strReader = New System.IO.StreamReader( _
-               sss, System.Text.Encoding.GetEncoding("shift_jis"))
+               myFile, System.Text.Encoding.GetEncoding("shift_jis"))
             i = 1 : ii = 1 : i2 = 1
             Do While Not strReader.EndOfStream
                 strText = strReader.ReadLine()
@@ -231,9 +230,9 @@ Partial Public Class Form1
                     Size_x = S * 16
                     Size_y = S * 16
                     ToolStripComboBox1.Text = S * 100 & "%"
-                    If dList(5) = "jyenog" Then PontType = 1
-                    If dList(5) = "jyenog2" Then PontType = 2
-                    If dList(5) = "jyenog3" Then PontType = 3
+                    If dList(5) = "jyenog" Then fileType = 1
+                    If dList(5) = "jyenog2" Then fileType = 2
+                    If dList(5) = "jyenog3" Then fileType = 3
                     ' Headers without colour fields fall back to a white background.
                     If UBound(dList) > 6 Then
                         Ba_color_R = CInt(dList(6))
@@ -269,10 +268,10 @@ Partial Public Class Form1
                         ' The format tag sets how many lower-point values a WAKU row has: jyenog3
                         ' has X and Y, jyenog2 has X only, and jyenog has none, so missing values
                         ' load as 0.
-                        If PontType = 3 Then '点移動数値のバージョン違いと結び
+                        If fileType = 3 Then '点移動数値のバージョン違いと結び
                             intWaku(16, i) = CInt(dList(17)) '下点　X
                             intWaku(17, i) = CInt(dList(18)) '下点　Ｙ
-                        ElseIf PontType = 2 Then
+                        ElseIf fileType = 2 Then
                             intWaku(16, i) = CInt(dList(17)) '下点　X
                             intWaku(17, i) = 0 '下点　Ｙ
                         Else
@@ -294,7 +293,7 @@ Partial Public Class Form1
                         ReDim Preserve strMoji(13, i2) '文字書き込み
                         ' jyenog2 and jyenog3 files use the same markers that s_Kakikomi writes.
                         ' jyenog files stored line breaks as "$".
-                        If PontType >= 2 Then '文字枠の変更に伴って再調整
+                        If fileType >= 2 Then '文字枠の変更に伴って再調整
                             dList(1) = dList(1).Replace("xxhcr", vbCrLf)
                             dList(1) = dList(1).Replace("xxcama", ",")
                         Else
@@ -355,7 +354,7 @@ Partial Public Class Form1
             Loop
 
             'オープンファイル名取り出し
-            openfilename = Dir(sss, FileAttribute.Normal)
+            openfilename = Dir(myFile, FileAttribute.Normal)
 
 FileClose:
             'ファイルを閉じる

@@ -226,16 +226,15 @@ Partial Public Class Form1
     End Sub
     '----------------------------------------矢印用タイマー
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Dim sx As Short = CShort(Size_x)
         ' A negative GetAsyncKeyState result means the key is held down at this moment. Only one
         ' direction is applied per tick, checked in the order right, left, up, down. With Ctrl the
         ' cursor moves one grid cell (Size_x), otherwise one pixel.
         If GetAsyncKeyState(Keys.Right) < 0 Then                    '右ページへ
             Dim x As Integer = Cursor.Position.X
             Dim y As Integer = Cursor.Position.Y
-            Dim pt As New Point
+            Dim pt As Point
             If GetAsyncKeyState(Keys.ControlKey) < 0 Then
-                pt = New Point(x + sx, y)
+                pt = New Point(x + Size_x, y)
             Else
                 pt = New Point(x + 1, y)
             End If
@@ -243,9 +242,9 @@ Partial Public Class Form1
         ElseIf GetAsyncKeyState(Keys.Left) < 0 Then                '左ページへ
             Dim x As Integer = Cursor.Position.X
             Dim y As Integer = Cursor.Position.Y
-            Dim pt As New Point
+            Dim pt As Point
             If GetAsyncKeyState(Keys.ControlKey) < 0 Then
-                pt = New Point(x - sx, y)
+                pt = New Point(x - Size_x, y)
             Else
                 pt = New Point(x - 1, y)
             End If
@@ -253,9 +252,9 @@ Partial Public Class Form1
         ElseIf GetAsyncKeyState(Keys.Up) < 0 Then                  '上ページへ
             Dim x As Integer = Cursor.Position.X
             Dim y As Integer = Cursor.Position.Y
-            Dim pt As New Point
+            Dim pt As Point
             If GetAsyncKeyState(Keys.ControlKey) < 0 Then
-                pt = New Point(x, y - sx)
+                pt = New Point(x, y - Size_x)
             Else
                 pt = New Point(x, y - 1)
             End If
@@ -263,23 +262,17 @@ Partial Public Class Form1
         ElseIf GetAsyncKeyState(Keys.Down) < 0 Then                '下ページへ
             Dim x As Integer = Cursor.Position.X
             Dim y As Integer = Cursor.Position.Y
-            Dim pt As New Point
+            Dim pt As Point
             If GetAsyncKeyState(Keys.ControlKey) < 0 Then
-                pt = New Point(x, y + sx)
+                pt = New Point(x, y + Size_x)
             Else
                 pt = New Point(x, y + 1)
             End If
             Cursor.Position = pt
         End If
-        Dim moutusnai As Integer
         ' The redraw waits until the mouse has moved and more than 2 ticks have passed since the
         ' last redraw, which limits how often PictureBox1 repaints while the mouse moves.
-        If maeIchiX = mouseIchiX And maeichiY = mouseIchiY Then
-            moutusnai = 0
-        Else
-            moutusnai = 1
-        End If
-        If moutusnai = 1 And TimeCount > 2 Then
+        If (maeIchiX <> mouseIchiX Or maeichiY <> mouseIchiY) And TimeCount > 2 Then
             PictureBox1.Refresh()
             TimeCount = 0
             maeIchiX = mouseIchiX

@@ -249,21 +249,21 @@ Partial Public Class Form1
         ' The dark block marks the lower right area that clears the hundreds digit.
         e.Graphics.FillRectangle(sbC2, 226, 19, 252, 36) '１の位からスペース部分をクリック指示
 
-        Dim kiribanaX, kiribanaY As Short
+        Dim suuTenX, suuX As Short
         If suuHyaku = 100 Then e.Graphics.FillRectangle(sbC, 226, 0, 252, 18)
 
         If suuTen > 0 Then
             ' Inverse of the hit test, so the highlight lands on the clicked cell, e.g. suuTen 30
             ' gives x=50.
-            kiribanaX = CShort((suuTen / 10 - 1) * 25)
-            e.Graphics.FillRectangle(sbC, kiribanaX, 0, 25, 18)
+            suuTenX = CShort((suuTen / 10 - 1) * 25)
+            e.Graphics.FillRectangle(sbC, suuTenX, 0, 25, 18)
 
         End If
 
         If suu > 0 Then
             ' Same 25 pixel step as the ones hit test, e.g. suu 3 gives x=50.
-            kiribanaY = CShort((suu - 1) * 25)
-            e.Graphics.FillRectangle(sbC, kiribanaY, 18, 25, 36)
+            suuX = CShort((suu - 1) * 25)
+            e.Graphics.FillRectangle(sbC, suuX, 18, 25, 36)
         End If
 
         sbC.Dispose()
@@ -274,13 +274,9 @@ Partial Public Class Form1
     Private Sub ListBox1_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox1.MouseUp
 
 
-        Dim selectedGrp As String = ""
-
         ' Clicking empty space leaves SelectedItem as Nothing, and then nothing is copied or run.
         If ListBox1.SelectedItem IsNot Nothing Then
-            selectedGrp = ListBox1.SelectedItem.ToString()
-
-            TextBox2.Text = selectedGrp
+            TextBox2.Text = ListBox1.SelectedItem.ToString()
 
 
             ' Runs Button6's click handler on the copied text as if the user had pressed it.

@@ -49,7 +49,7 @@ Module Module2
     Public Sub color_In()
 
         Dim txtName As String
-        Dim coler_Data() As String
+        Dim dList() As String
 
         If File.Exists(Form1.myPath & "\color\Color.txt") = False Then
             MessageBox.Show("カラーファイルが移動されて、読込みできません。確認ください。", "注意")
@@ -66,10 +66,10 @@ Module Module2
         ' A file with more than six lines, a line with fewer than three fields, or text that is
         ' not numeric throws here. With fewer lines, the later presets stay unchanged.
         Do Until sr.EndOfStream
-            coler_Data = sr.ReadLine.Split(",")
-            color_Data(0, i) = coler_Data(0)
-            color_Data(1, i) = coler_Data(1)
-            color_Data(2, i) = coler_Data(2)
+            dList = sr.ReadLine.Split(",")
+            color_Data(0, i) = dList(0)
+            color_Data(1, i) = dList(1)
+            color_Data(2, i) = dList(2)
             i = i + 1
         Loop
 
