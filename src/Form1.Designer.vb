@@ -113,7 +113,7 @@ Partial Class Form1
         Me.ToolStripMenuItem5 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem6 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripTextBox9 = New System.Windows.Forms.ToolStripTextBox()
-        Me.マス目を消すToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.マス目切替ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.マス目を表示ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.マス目を消すToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripTextBox3 = New System.Windows.Forms.ToolStripTextBox()
@@ -1056,7 +1056,7 @@ Partial Class Form1
         'MenuStrip1
         '
         Me.MenuStrip1.AutoSize = False
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.新規作成ToolStripMenuItem, Me.開くToolStripMenuItem, Me.上書保存ToolStripMenuItem, Me.名前と付けて保存ToolStripMenuItem, Me.終了ToolStripMenuItem, Me.出力印刷画像ToolStripMenuItem, Me.ToolStripTextBox10, Me.ToolStripTextBox8, Me.ToolStripMenuItem1, Me.ToolStripMenuItem4, Me.ToolStripMenuItem5, Me.ToolStripMenuItem6, Me.ToolStripTextBox9, Me.マス目を消すToolStripMenuItem, Me.ToolStripTextBox3, Me.ToolStripComboBox1, Me.ＨＰToolStripMenuItem1, Me.V100ToolStripMenuItem, Me.ＨＰToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.新規作成ToolStripMenuItem, Me.開くToolStripMenuItem, Me.上書保存ToolStripMenuItem, Me.名前と付けて保存ToolStripMenuItem, Me.終了ToolStripMenuItem, Me.出力印刷画像ToolStripMenuItem, Me.ToolStripTextBox10, Me.ToolStripTextBox8, Me.ToolStripMenuItem1, Me.ToolStripMenuItem4, Me.ToolStripMenuItem5, Me.ToolStripMenuItem6, Me.ToolStripTextBox9, Me.マス目切替ToolStripMenuItem, Me.ToolStripTextBox3, Me.ToolStripComboBox1, Me.ＨＰToolStripMenuItem1, Me.V100ToolStripMenuItem, Me.ＨＰToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(1002, 33)
@@ -1190,14 +1190,14 @@ Partial Class Form1
         Me.ToolStripTextBox9.Size = New System.Drawing.Size(20, 29)
         Me.ToolStripTextBox9.Text = "｜"
         '
-        'マス目を消すToolStripMenuItem
+        'マス目切替ToolStripMenuItem
         '
-        Me.マス目を消すToolStripMenuItem.BackColor = System.Drawing.Color.White
-        Me.マス目を消すToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.マス目を表示ToolStripMenuItem, Me.マス目を消すToolStripMenuItem1})
-        Me.マス目を消すToolStripMenuItem.Font = New System.Drawing.Font("Yu Gothic UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.マス目を消すToolStripMenuItem.Name = "マス目を消すToolStripMenuItem"
-        Me.マス目を消すToolStripMenuItem.Size = New System.Drawing.Size(73, 29)
-        Me.マス目を消すToolStripMenuItem.Text = "マス目切替"
+        Me.マス目切替ToolStripMenuItem.BackColor = System.Drawing.Color.White
+        Me.マス目切替ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.マス目を表示ToolStripMenuItem, Me.マス目を消すToolStripMenuItem1})
+        Me.マス目切替ToolStripMenuItem.Font = New System.Drawing.Font("Yu Gothic UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.マス目切替ToolStripMenuItem.Name = "マス目切替ToolStripMenuItem"
+        Me.マス目切替ToolStripMenuItem.Size = New System.Drawing.Size(73, 29)
+        Me.マス目切替ToolStripMenuItem.Text = "マス目切替"
         '
         'マス目を表示ToolStripMenuItem
         '
@@ -1501,7 +1501,7 @@ Partial Class Form1
     Friend WithEvents 名前と付けて保存ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 終了ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 出力印刷画像ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents マス目を消すToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents マス目切替ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ＨＰToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents V100ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ＨＰToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
